@@ -1,0 +1,973 @@
+Imports System.IO
+Imports Ionic.Zip
+
+''' <summary>
+''' This is the main window. The start screen leads to Panel1, where the bundle, the logo source and
+''' the version are chosen before the .ipcc packages are built.
+''' </summary>
+Public Class Form1
+    ''' <summary>
+    ''' This is set to "" when check() cannot find iTunes.exe, so later File.Exists tests fail.
+    ''' </summary>
+    Public itunespath As String
+    ''' <summary>
+    ''' This is set to "" when check() cannot find plutil.exe. Tick and unTick refuse to run unless
+    ''' this file exists.
+    ''' </summary>
+    Public plutilpath As String
+    ''' <summary>
+    ''' These are the image files copied over every FSO and TS logo name in "Logo From File" mode.
+    ''' File.Copy needs both to name existing files.
+    ''' </summary>
+    Public blackPath, etchedPath As String
+
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        GroupBox1.Visible = False
+        RadioButton1.Enabled = True
+        Me.Size = Me.Size
+        ' The Program Files paths are tried first. check() switches to the " (x86)" folders only
+        ' when iTunes is not found here.
+        itunespath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) + "\iTunes\iTunes.exe"
+        'Define PlutilPath
+        plutilpath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) + "\Common Files\Apple\Apple Application Support\plutil.exe"
+    End Sub
+
+    ''' <summary>
+    ''' This retries both tools under "Program Files (x86)". A tool that is still missing gets an
+    ''' empty path and a prompt to set it in Advanced.
+    ''' </summary>
+    Sub check()
+        'Define ItunesPath (x86)
+        itunespath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) + " (x86)\iTunes\iTunes.exe"
+        'Define PlutilPath (x86)
+        ' This is for x86 Machines.
+        plutilpath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) + " (x86)\Common Files\Apple\Apple Application Support\plutil.exe"
+
+        ' Continue Check for itunes.exe
+        If Not File.Exists(itunespath) Then
+            MessageBox.Show("Could not find iTunes.exe. Please provide the file manually in ""Advanced"".")
+            itunespath = ""
+        Else
+            ' Starting iTunes with this switch sets its carrier-testing preference to 1.
+            Process.Start(itunespath, "/setPrefInt carrier-testing 1")
+        End If
+
+        ' Continue Check for plutil.exe
+        If Not File.Exists(plutilpath) Then
+            MessageBox.Show("Could not find plutil.exe. Please provide the file manually in ""Advanced"".")
+            plutilpath = ""
+        End If
+    End Sub
+    ''' <summary>
+    ''' This copies Src into Dest recursively, overwriting files with the same name. Files already
+    ''' in Dest that are not in Src are kept. It returns False only when the user cancels the
+    ''' prompt, and throws when Src does not exist.
+    ''' </summary>
+    Public Function CopyDirectory(ByVal Src As String, ByVal Dest As String, Optional ByVal bQuiet As Boolean = False) As Boolean
+
+        If (IO.Directory.Exists(Src) = False) Then
+            Throw New IO.DirectoryNotFoundException("The directory " & Src & " does not exists")
+        End If
+
+        ' The prompt appears only for the top-level call. Nested folders are copied with bQuiet
+        ' True so the user is asked at most once.
+        If IO.Directory.Exists(Dest) AndAlso Not bQuiet AndAlso MessageBox.Show("directory " & Dest & " already exists." & vbNewLine & "If you continue, any files with the same name will be overwritten", "Continue?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Cancel Then
+            Return False
+        End If
+
+        ' A trailing separator is ensured because child names are appended to Dest by plain
+        ' concatenation.
+        If Dest.Substring(Dest.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+            Dest = Dest & IO.Path.DirectorySeparatorChar
+        End If
+
+        If (IO.Directory.Exists(Dest) = False) Then
+            IO.Directory.CreateDirectory(Dest)
+        End If
+
+        ' Each entry is a full path. Subfolders recurse, and files are copied under the same name.
+        Dim fileandDirectoryEntries As String() = IO.Directory.GetFileSystemEntries(Src)
+        For Each thingy As String In fileandDirectoryEntries
+            If IO.Directory.Exists(thingy) Then
+                CopyDirectory(thingy, Dest & IO.Path.GetFileName(thingy), True)
+            Else
+                IO.File.Copy(thingy, Dest & IO.Path.GetFileName(thingy), True)
+            End If
+        Next
+
+        Return True
+    End Function
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        GroupBox1.Visible = True
+        RadioButton1.Checked = True
+        Panel1.Visible = True
+        Button1.Visible = False
+        ' The window is enlarged so the whole of Panel1 fits.
+        Me.Size = New Size(500, 570)
+        ' When iTunes is not at the Load path, check() tries the x86 path and starts iTunes only
+        ' if it finds it there.
+        If Not File.Exists(itunespath) Then
+            check()
+        Else
+            Process.Start(itunespath, "/setPrefInt carrier-testing 1")
+        End If
+    End Sub
+
+    Private Sub Button2_Click_1(sender As Object, e As EventArgs)
+        FolderBrowserDialog1.ShowDialog()
+        ' Only folders whose path contains ".bundle" are accepted. Any other choice, or Cancel,
+        ' leaves TextBox2 unchanged.
+        Dim result As Boolean = FolderBrowserDialog1.SelectedPath.Contains(".bundle")
+        If result = True Then
+            TextBox2.Text = FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
+        Dim carrierBundles = Directory.GetDirectories(Application.StartupPath + "/" + ComboBox1.Text + " Carrier Bundles")
+        For Each carrierCarrier In carrierBundles
+            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierCarrier))
+        Next
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+        GroupBox2.Enabled = True
+        GroupBox3.Enabled = False
+        RadioButton2.Enabled = True
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs)
+        GroupBox3.Enabled = True
+        GroupBox2.Enabled = False
+        RadioButton1.Enabled = True
+        MsgBox("Be Careful, This is very Buggy")
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs)
+        OpenFileDialog3.ShowDialog()
+    End Sub
+
+    Private Sub Button4_Click(sender As Object, e As EventArgs)
+        OpenFileDialog2.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        OpenFileDialog2.ShowDialog()
+    End Sub
+
+    Private Sub Button5_Click(sender As Object, e As EventArgs)
+        OpenFileDialog1.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        OpenFileDialog1.ShowDialog()
+    End Sub
+
+    Private Sub Button6_Click(sender As Object, e As EventArgs)
+
+        FontDialog1.Font = TextBox5.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox5.Font = FontDialog1.Font
+            PictureBox3.Image = saveStringAsImage(TextBox5)
+
+        End If
+    End Sub
+
+    Private Sub Button7_Click(sender As Object, e As EventArgs)
+        FontDialog1.Font = TextBox3.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox3.Font = FontDialog1.Font
+            PictureBox1.Image = saveStringAsImage(TextBox3)
+        End If
+    End Sub
+    Private Sub Button9_Click(sender As Object, e As EventArgs)
+
+        If CheckBox1.Checked = False Then
+            unTick()
+
+        Else
+            Tick()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Builds the package for the bundle layout used when CheckBox1 is ticked. First it checks the
+    ''' inputs, copies the bundle, swaps the logos and updates version.plist. If that succeeds (done
+    ''' = True), it updates Info.plist, converts it back to binary and writes both .ipcc files to
+    ''' the desktop.
+    ''' </summary>
+    Private Sub Tick()
+        Dim count11 As Integer
+        Dim version As Decimal = Nothing
+        Dim cpip As Process = Nothing
+        Dim cpsr As StreamWriter
+        Dim version1 As String = Nothing
+        Dim version2 As String = Nothing
+        Dim plist2 As String = Nothing
+        Dim info() As String = Nothing
+        Dim ipccFile As String = Nothing
+        Dim titems() As String
+        Dim versionl1 As Integer = 0
+        Dim versionl2 As Integer = 0
+        Dim done As Boolean = False
+        Dim cpVersionEmp As Boolean = False
+        Dim imgEmpty As Boolean = False
+        Dim carrierBundleEmpty As Boolean = False
+        Dim skip As Boolean = False
+        ' The version text must be numeric, because Decimal.Parse below relies on it.
+        If IsNumeric(TextBox1.Text) = False Then
+            MessageBox.Show("Invaild Carrier Bundle Version.")
+            Exit Sub
+        End If
+        ' A bundle counts as missing only when the combo boxes are incomplete and TextBox2 is also
+        ' empty.
+        If ComboBox1.Text = "" Or ComboBox2.Text = "" Then
+            carrierBundleEmpty = (TextBox2.Text = "")
+        End If
+        If Not carrierBundleEmpty Then
+            If RadioButton1.Checked Then
+                ' This is checked only in "Logo From File" mode, and it looks only at PictureBox4.
+                imgEmpty = (PictureBox4.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
+            End If
+            If Not imgEmpty Then
+                If RadioButton2.Checked Then
+                    ' In "Create Logo" mode, both texts must be non-empty.
+                    cpVersionEmp = (TextBox5.Text = "") Or (TextBox6.Text = "")
+                End If
+                If Not cpVersionEmp Then
+                    If Not File.Exists(plutilpath) Then
+                        MessageBox.Show("Could not find plutil.exe. Please provide the file manually in ""Advanced"".")
+                        Exit Sub
+                    End If
+                    ' The input controls stay disabled while processing, and each exit path below
+                    ' turns them back on.
+                    Panel1.Enabled = False
+                    GroupBox1.Enabled = False
+
+                    ' The Payload folder is recreated empty so files from an earlier run cannot
+                    ' end up in the new package.
+                    If Directory.Exists(Application.StartupPath + "\tmp\custom\Payload") Then
+                        Directory.Delete(Application.StartupPath + "\tmp\custom\Payload", True)
+                    End If
+                    Directory.CreateDirectory(Application.StartupPath + "\tmp\custom\Payload")
+
+                    plist2 = ""
+                    ipccFile = ""
+                    ' A bundle folder picked in TextBox2 takes priority over the Device/Carrier
+                    ' combo boxes.
+                    If Not TextBox2.Text = "" Then
+                        plist2 = TextBox2.Text
+                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + Path.GetFileName(TextBox2.Text)
+                    Else
+                        ' iOS6.1 Paths and .bundles
+                        plist2 = Application.StartupPath + "\" + "iOS6\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
+                        ' The stock bundle is read from "<StartupPath>\iOS6\<device> Carrier
+                        ' Bundles\<carrier>.bundle". The copy keeps the same folder name under
+                        ' Payload.
+                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + ComboBox2.Text + ".bundle"
+                    End If
+                    ' This returns False only when the user cancels the overwrite prompt. A
+                    ' missing source folder throws DirectoryNotFoundException instead.
+                    Dim dirCopy As Boolean = CopyDirectory(plist2, ipccFile, False)
+                    If dirCopy = True Then
+                        ' Caught plutil step
+                        cpip = New Process
+                        cpip.StartInfo.FileName = "cmd.exe"
+                        cpip.StartInfo.RedirectStandardInput = True
+                        cpip.StartInfo.UseShellExecute = False
+                        cpip.StartInfo.CreateNoWindow = True
+                        cpip.StartInfo.RedirectStandardOutput = True
+                        cpip.Start()
+                        cpsr = cpip.StandardInput
+                        ' cmd runs plutil in place on the copied Info.plist. This turns a binary
+                        ' plist into XML so the line search below can find the keys. The trailing
+                        ' "exit" ends cmd; without it WaitForExit would not return. Both paths are
+                        ' quoted so they can contain spaces.
+                        cpsr.WriteLine("""" + plutilpath + """ -convert xml1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+                        cpip.WaitForExit()
+                        Dim list As ArrayList = New ArrayList()
+                        Dim list1 As ArrayList = New ArrayList()
+                        Dim di As DirectoryInfo = New DirectoryInfo(ipccFile)
+                        Dim files As IO.FileInfo() = di.GetFiles()
+                        Dim fileItem As IO.FileInfo
+                        Dim j As Integer = 0
+
+                        For Each fileItem In files
+                            ' Image names containing "FSO" get the Black/White logo, and names
+                            ' containing "TS" get the etched logo. A name containing both goes
+                            ' only to the FSO list. Extensions are dropped here and every name is
+                            ' later written back as ".png".
+                            If fileItem.Name.Contains("FSO") Then
+                                list.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                            ElseIf fileItem.Name.Contains("TS") Then
+                                list1.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                            End If
+                            j = j + 1
+                        Next
+                        Dim ext As Boolean = False
+                        For Each stringg1 As String In list
+                            If stringg1.Contains("@2x") Then
+                                ext = True
+                            End If
+                        Next
+                        ' If no name in the group already has "@2x", a "@2x" twin is added for
+                        ' each one, so high-resolution files are created as well. Example:
+                        ' "FSO_CARRIER_LOGO" also yields "FSO_CARRIER_LOGO@2x".
+                        If ext = False Then
+                            ' The loop runs over a copy, because adding to an ArrayList while
+                            ' enumerating that same list throws InvalidOperationException.
+                            For Each stringg As String In list.Clone
+
+                                list.Add(stringg + "@2x")
+
+                            Next
+                        End If
+                        ext = False
+                        For Each stringg1 As String In list1
+                            If stringg1.Contains("@2x") Then
+                                ext = True
+                            End If
+                        Next
+                        If ext = False Then
+                            For Each stringg As String In list1.Clone
+
+                                list1.Add(stringg + "@2x")
+
+                            Next
+                        End If
+                        If RadioButton1.Checked = True Then
+                            For Each item As String In list
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                ' The old file is deleted first because File.Copy without
+                                ' overwrite throws when the target exists. File.Delete does not
+                                ' throw when the file is missing, which is the case for the added
+                                ' @2x names.
+                                File.Copy(blackPath, ipccFile + "/" + item + ".png")
+                            Next
+                            For Each item As String In list1
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                File.Copy(etchedPath, ipccFile + "/" + item + ".png")
+                            Next
+                        Else
+                            For Each item As String In list
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                ' A fresh bitmap is rendered for each file from the text box's
+                                ' current text, color and font.
+                                saveStringAsImage(TextBox5).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                            Next
+                            For Each item As String In list1
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                saveStringAsImage(TextBox6).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                            Next
+                        End If
+                        ' iOS6.1 End
+
+                        ' Checks and replaces version.plist
+                        ' /* REQUIRED
+                        ' Changing the Version.plist is completely required.
+                        ' otherwize, the phone won't register a change of the carrier.
+                        ' */
+                        titems = File.ReadAllLines(ipccFile + "/version.plist")
+                        count11 = 0
+                        For Each line As String In titems
+
+                            If line.Contains("CFBundleShortVersionString") Then
+                                ' The value is taken to be on the line right after its key. So the
+                                ' stored index points at the <string> line, not the key line.
+                                versionl1 = count11 + 1
+                            ElseIf line.Contains("CFBundleVersion") Then
+                                versionl2 = count11 + 1
+                            End If
+                            count11 += 1
+                        Next
+
+                        ' The version is always raised by 0.1 over the typed value. For example, 2
+                        ' becomes 2.1 and 5.25 becomes 5.35.
+                        version = Decimal.Parse(TextBox1.Text)
+                        version += 0.1
+                        version1 = vbTab + "<string>" + version.ToString + "</string>"
+                        version2 = vbTab + "<string>" + version.ToString + ".0</string>"
+                        ' The short version string gets the ".0" form, e.g.
+                        ' "<string>2.1.0</string>". CFBundleVersion gets the plain form,
+                        ' "<string>2.1</string>". Both lines are rewritten with a single leading
+                        ' tab.
+                        titems(versionl1) = version2
+                        titems(versionl2) = version1
+                        IO.File.WriteAllLines(ipccFile + "/version.plist", titems)
+                        ' End versiob Replacement.
+
+                        ' Checks if Original Info.plist Version didn't changed. so you don't need to manually change it.
+                        info = File.ReadAllLines(ipccFile + "\Info.plist")
+                        ' The indexes are reset so the Info.plist search does not reuse the
+                        ' version.plist positions.
+                        versionl1 = 0
+                        versionl2 = 0
+                        count11 = 0
+                        For Each line As String In info
+                            If line.Contains("CFBundleShortVersionString") Then
+                                versionl1 = count11 + 1
+                            ElseIf line.Contains("CFBundleVersion") Then
+                                versionl2 = count11 + 1
+                            End If
+                            count11 += 1
+                        Next
+                        ' This gates the second half of the method. The Info.plist edits, the
+                        ' conversion back and the zipping only run when done is True.
+                        done = (versionl1 <= count11) And (versionl2 <= count11)
+                        If done = False Then
+                            Panel1.Enabled = True
+                            GroupBox1.Enabled = True
+                            ' The whole tmp folder is removed on this failure, including any
+                            ' earlier "original" copy.
+                            If Directory.Exists(Application.StartupPath + "/tmp") Then
+                                Directory.Delete(Application.StartupPath + "/tmp", True)
+                            End If
+                            MessageBox.Show("Could not change Info.plist Version, check plutil.exe")
+                            skip = True
+                        End If
+                        ' End of Erorr checking
+                    Else
+                        Panel1.Enabled = True
+                        GroupBox1.Enabled = True
+                        MessageBox.Show("Error copying directory")
+                        ' "Done" will only mark as a success when it has gone through. otherwize turns False.
+                    End If
+                End If
+            End If
+
+        End If
+
+        ' Reached when processing never set done. A message is shown here only for the input check
+        ' that failed. If processing itself failed, its own message has already been shown.
+        If done = False Then
+            If cpVersionEmp = False Then
+                If imgEmpty = False Then
+                    If carrierBundleEmpty = True Then
+                        carrierBundleEmpty = False
+                        MessageBox.Show("Please choose carrier bundle to modify.")
+                        Exit Sub
+                    Else
+                        ' Nothing is shown here, because the copy or version step has already
+                        ' reported its error.
+                        skip = False
+                        Exit Sub
+                    End If
+                Else
+                    imgEmpty = False
+                    MessageBox.Show("Please choose carrier logos.")
+                    Exit Sub
+                End If
+            Else
+                cpVersionEmp = False
+                MessageBox.Show("Please type carrier logo texts.")
+                Exit Sub
+            End If
+        Else
+            ' The same version strings written to version.plist go into the matching Info.plist
+            ' lines.
+            done = False
+            ' Replace .plist Versioning
+            info(versionl1) = version2
+            info(versionl2) = version1
+            IO.File.WriteAllLines(ipccFile + "\Info.plist", info)
+            ' Convert Info.plist back into original format required
+            ' Replacement of version done.
+            count11 = 0
+            ' The same Process object and StartInfo are started again, which runs a new cmd.exe
+            ' for the reverse conversion.
+            cpip.Start()
+            cpsr = cpip.StandardInput
+            ' Info.plist is written back in binary form after the text edits.
+            cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+            cpip.WaitForExit()
+            ' Earlier packages with the same names on the desktop are deleted before saving. The
+            ' name is "<bundle name>_<version>.ipcc", e.g. "Carrier_2.1.ipcc" for "Carrier.bundle"
+            ' with version 2.
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+            End If
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+            End If
+
+            Using zip1 As ZipFile = New ZipFile
+                ' This adds the contents of tmp/custom, so the archive root holds
+                ' "Payload/<name>.bundle".
+                zip1.AddDirectory(Application.StartupPath + "/tmp/custom")
+                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+                MsgBox("File Saved, File has been saved to your Desktop")
+            End Using
+            ' An untouched copy of the source bundle is zipped as "<bundle name>_original.ipcc"
+            ' with the same Payload layout. The copy asks before overwriting if tmp/original
+            ' already holds this bundle.
+            Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
+            If cpsuccess = True Then
+                Using zip1 As ZipFile = New ZipFile
+                    zip1.AddDirectory(Application.StartupPath + "/tmp/original")
+                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+                End Using
+                ' The controls are re-enabled here only when both packages exist on the desktop.
+                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")) Then
+                    Panel1.Enabled = True
+                    GroupBox1.Enabled = True
+                End If
+            Else
+                Panel1.Enabled = True
+                GroupBox1.Enabled = True
+                MessageBox.Show("Error copying directory")
+            End If
+        End If
+    End Sub
+
+    Private Sub PictureBox_Click(sender As Object, e As EventArgs)
+        ColorDialog1.AllowFullOpen = True
+        ColorDialog1.ShowHelp = True
+        ColorDialog1.Color = TextBox6.ForeColor
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox6.ForeColor = ColorDialog1.Color
+            PictureBox1.BackColor = ColorDialog1.Color
+        End If
+    End Sub
+
+    Private Sub PictureBox2_Click(sender As Object, e As EventArgs)
+        ColorDialog2.AllowFullOpen = True
+        ColorDialog2.ShowHelp = True
+        ColorDialog2.Color = TextBox6.ForeColor
+        If ColorDialog2.ShowDialog() = DialogResult.OK Then
+            TextBox6.ForeColor = ColorDialog2.Color
+            PictureBox2.BackColor = ColorDialog2.Color
+        End If
+    End Sub
+
+    Private Sub RadioButton1_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
+        GroupBox2.Enabled = True
+        GroupBox3.Enabled = False
+        RadioButton2.Enabled = True
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton2.CheckedChanged
+        GroupBox3.Enabled = True
+        GroupBox2.Enabled = False
+        RadioButton1.Enabled = True
+        MsgBox("Be Careful, This is very Buggy")
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' This lists subfolders of "<StartupPath>/<device> Carrier Bundles", e.g. "iPhone Carrier
+        ' Bundles". It throws DirectoryNotFoundException when that folder is missing.
+        Dim carrierBundles = Directory.GetDirectories(Application.StartupPath + "/" + ComboBox1.Text + " Carrier Bundles")
+        ' The list is cleared so switching devices does not mix or repeat carriers.
+        ComboBox2.Items.Clear()
+        For Each carrierCarrier In carrierBundles
+            ' This drops the ".bundle" extension. Tick and unTick add it back when building the
+            ' path.
+            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierCarrier))
+        Next
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        FolderBrowserDialog1.ShowDialog()
+        Dim result As Boolean = FolderBrowserDialog1.SelectedPath.Contains(".bundle")
+        If result = True Then
+            TextBox2.Text = FolderBrowserDialog1.SelectedPath
+        End If
+    End Sub
+
+    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
+        OpenFileDialog3.ShowDialog()
+    End Sub
+
+    Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
+        OpenFileDialog2.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        OpenFileDialog2.ShowDialog()
+    End Sub
+
+    Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
+        OpenFileDialog1.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        OpenFileDialog1.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' After a font change, the Black/White text preview is re-rendered into PictureBox3.
+    ''' </summary>
+    Private Sub Button6_Click_1(sender As Object, e As EventArgs) Handles Button6.Click
+        FontDialog1.Font = TextBox5.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox5.Font = FontDialog1.Font
+            PictureBox3.Image = saveStringAsImage(TextBox5)
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' After a font change, the etched text is re-rendered into PictureBox1.
+    ''' </summary>
+    Private Sub Button7_Click_1(sender As Object, e As EventArgs) Handles Button7.Click
+        FontDialog1.Font = TextBox6.Font
+        If FontDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox6.Font = FontDialog1.Font
+            PictureBox1.Image = saveStringAsImage(TextBox6)
+        End If
+    End Sub
+    ''' <summary>
+    ''' This renders the text box's text onto a bitmap the size of the box, with a fully transparent
+    ''' background. Text wider or taller than the box is cut off. The caller owns the returned
+    ''' bitmap.
+    ''' </summary>
+    Function saveStringAsImage(ByVal textBox As TextBox, Optional ByVal dest As String = "") As System.Drawing.Bitmap
+        Dim pixelWidth As Integer
+        Dim bm As Drawing.Bitmap
+        Dim g As Drawing.Graphics
+        Dim font As Drawing.Font
+        Dim rectF As Drawing.PointF
+        Dim brush As Drawing.SolidBrush
+        Dim brush1 As Drawing.SolidBrush
+        ' Create an empty Bitmap image
+        pixelWidth = textBox.Size.Width
+        ' The width and height come from the control's size, not the text, so the image matches
+        ' the box on screen.
+        bm = New Drawing.Bitmap(pixelWidth, textBox.Size.Height)
+
+        ' Get the Graphics object for the Bitmap, to draw our string
+        g = Drawing.Graphics.FromImage(bm)
+
+        ' Let's create a font. This is part of the text embedding in the Bitmap.
+        font = New Drawing.Font(textBox.Font.Name, textBox.Font.Size)
+
+        ' The text is drawn from the top-left corner with no padding.
+        rectF = New Drawing.PointF(0, 0)
+
+        ' Need some colors, obviously for the text and background.
+        brush = New Drawing.SolidBrush(textBox.ForeColor)
+        ' Alpha 0 makes the background transparent, and the PNG keeps that.
+        brush1 = New Drawing.SolidBrush(Drawing.Color.FromArgb(0, 0, 0, 0))
+
+        ' Draw the transparent background
+        g.FillRectangle(brush1, 0, 0, textBox.Size.Width, textBox.Size.Height)
+
+        ' Draw this into the buffer surface first, in this case the Bitmap image.
+        g.DrawString(textBox.Text, font, brush, rectF)
+
+        Return bm
+    End Function
+
+    ''' <summary>
+    ''' This runs the same steps as Tick. The only difference is the stock bundle source folder,
+    ''' which has no "iOS6" level.
+    ''' </summary>
+    Private Sub unTick()
+        Dim count11 As Integer
+        Dim version As Decimal = Nothing
+        Dim cpip As Process = Nothing
+        Dim cpsr As StreamWriter
+        Dim version1 As String = Nothing
+        Dim version2 As String = Nothing
+        Dim plist2 As String = Nothing
+        Dim info() As String = Nothing
+        Dim ipccFile As String = Nothing
+        Dim titems() As String
+        Dim versionl1 As Integer = Nothing
+        Dim versionl2 As Integer = Nothing
+        Dim done As Boolean = False
+        Dim cpVersionEmp As Boolean = False
+        Dim imgEmpty As Boolean = False
+        Dim carrierBundleEmpty As Boolean = False
+        Dim skip As Boolean = False
+        If IsNumeric(TextBox1.Text) = False Then
+            MessageBox.Show("Invaild Carrier Bundle Version.")
+            Exit Sub
+        End If
+        If ComboBox1.Text = "" Or ComboBox2.Text = "" Then
+            carrierBundleEmpty = (TextBox2.Text = "")
+        End If
+        If Not carrierBundleEmpty Then
+            If RadioButton1.Checked Then
+                imgEmpty = (PictureBox4.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
+            End If
+            If Not imgEmpty Then
+                If RadioButton2.Checked Then
+                    cpVersionEmp = (TextBox5.Text = "") Or (TextBox6.Text = "")
+                End If
+                If Not cpVersionEmp Then
+                    If Not File.Exists(plutilpath) Then
+                        MessageBox.Show("Could not find plutil.exe. Please provide the file manually in ""Advanced"".")
+                        Exit Sub
+                    End If
+                    Panel1.Enabled = False
+                    GroupBox1.Enabled = False
+                    If Directory.Exists(Application.StartupPath + "\tmp\custom\Payload") Then
+                        Directory.Delete(Application.StartupPath + "\tmp\custom\Payload", True)
+                    End If
+                    Directory.CreateDirectory(Application.StartupPath + "\tmp\custom\Payload")
+                    plist2 = ""
+                    ipccFile = ""
+                    If Not TextBox2.Text = "" Then
+                        plist2 = TextBox2.Text
+                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + Path.GetFileName(TextBox2.Text)
+                    Else
+                        ' Stock bundles for this mode are read from "<StartupPath>\<device>
+                        ' Carrier Bundles\<carrier>.bundle".
+                        plist2 = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
+                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + ComboBox2.Text + ".bundle"
+                    End If
+                    Dim dirCopy As Boolean = CopyDirectory(plist2, ipccFile, False)
+                    If dirCopy = True Then
+                        ' Caught plutil step
+                        cpip = New Process
+                        cpip.StartInfo.FileName = "cmd.exe"
+                        cpip.StartInfo.RedirectStandardInput = True
+                        cpip.StartInfo.UseShellExecute = False
+                        cpip.StartInfo.CreateNoWindow = True
+                        cpip.StartInfo.RedirectStandardOutput = True
+                        cpip.Start()
+                        cpsr = cpip.StandardInput
+                        ' This converts Info.plist to XML so its keys can be found line by line.
+                        ' The "exit" line lets WaitForExit return.
+                        cpsr.WriteLine("""" + plutilpath + """ -convert xml1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+                        cpip.WaitForExit()
+                        Dim list As ArrayList = New ArrayList()
+                        Dim list1 As ArrayList = New ArrayList()
+                        Dim di As DirectoryInfo = New DirectoryInfo(ipccFile)
+                        Dim files As IO.FileInfo() = di.GetFiles()
+                        Dim fileItem As IO.FileInfo
+                        Dim j As Integer = 0
+                        For Each fileItem In files
+                            If fileItem.Name.Contains("FSO") Then
+                                list.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                            ElseIf fileItem.Name.Contains("TS") Then
+                                list1.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                            End If
+                            j = j + 1
+                        Next
+                        Dim ext As Boolean = False
+                        For Each stringg1 As String In list
+                            If stringg1.Contains("@2x") Then
+                                ext = True
+                            End If
+                        Next
+                        If ext = False Then
+                            ' This loops over a copy, because adding to the list being enumerated
+                            ' would throw.
+                            For Each stringg As String In list.Clone
+
+                                list.Add(stringg + "@2x")
+
+                            Next
+                        End If
+                        ext = False
+                        For Each stringg1 As String In list1
+                            If stringg1.Contains("@2x") Then
+                                ext = True
+                            End If
+                        Next
+                        If ext = False Then
+                            For Each stringg As String In list1.Clone
+
+                                list1.Add(stringg + "@2x")
+
+                            Next
+                        End If
+                        If RadioButton1.Checked = True Then
+                            For Each item As String In list
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                File.Copy(blackPath, ipccFile + "/" + item + ".png")
+                            Next
+                            For Each item As String In list1
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                File.Copy(etchedPath, ipccFile + "/" + item + ".png")
+                            Next
+                        Else
+                            For Each item As String In list
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                saveStringAsImage(TextBox5).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                            Next
+                            For Each item As String In list1
+                                File.Delete(ipccFile + "/" + item + ".png")
+                                saveStringAsImage(TextBox6).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                            Next
+                        End If
+                        ' iOS6.1 End
+                        ' Checks and replaces version.plist
+                        titems = File.ReadAllLines(ipccFile + "/version.plist")
+                        count11 = 0
+                        For Each line As String In titems
+
+                            If line.Contains("CFBundleShortVersionString") Then
+                                versionl1 = count11 + 1
+                            ElseIf line.Contains("CFBundleVersion") Then
+                                versionl2 = count11 + 1
+                            End If
+                            count11 += 1
+                        Next
+
+                        version = Decimal.Parse(TextBox1.Text)
+                        version += 0.1
+                        version1 = vbTab + "<string>" + version.ToString + "</string>"
+                        version2 = vbTab + "<string>" + version.ToString + ".0</string>"
+                        ' The short version string gets "x.y.0" and CFBundleVersion gets "x.y",
+                        ' each on the line after its key.
+                        titems(versionl1) = version2
+                        titems(versionl2) = version1
+                        IO.File.WriteAllLines(ipccFile + "/version.plist", titems)
+                        ' End versiob Replacement.
+
+                        ' Checks if Original Info.plist Version didn't changed. so you don't need to manually change it.
+                        info = File.ReadAllLines(ipccFile + "\Info.plist")
+                        versionl1 = 0
+                        versionl2 = 0
+                        count11 = 0
+                        For Each line As String In info
+                            If line.Contains("CFBundleShortVersionString") Then
+                                versionl1 = count11 + 1
+                            ElseIf line.Contains("CFBundleVersion") Then
+                                versionl2 = count11 + 1
+                            End If
+                            count11 += 1
+                        Next
+                        ' Only when done is True does the Info.plist update, the binary conversion
+                        ' and the zipping below run.
+                        done = (versionl1 <= count11) And (versionl2 <= count11)
+                        If done = False Then
+                            Panel1.Enabled = True
+                            GroupBox1.Enabled = True
+                            If Directory.Exists(Application.StartupPath + "/tmp") Then
+                                Directory.Delete(Application.StartupPath + "/tmp", True)
+                            End If
+                            MessageBox.Show("Could not change Info.plist Version, check plutil.exe")
+                            skip = True
+                        End If
+                        ' End of Erorr checking
+                    Else
+                        Panel1.Enabled = True
+                        GroupBox1.Enabled = True
+                        MessageBox.Show("Error copying directory")
+                    End If
+                End If
+            End If
+
+        End If
+
+        If done = False Then
+            If cpVersionEmp = False Then
+                If imgEmpty = False Then
+                    If carrierBundleEmpty = True Then
+                        carrierBundleEmpty = False
+                        MessageBox.Show("Please choose carrier bundle to modify.")
+                        Exit Sub
+                    Else
+                        skip = False
+                        Exit Sub
+                    End If
+                Else
+                    imgEmpty = False
+                    MessageBox.Show("Please choose carrier logos.")
+                    Exit Sub
+                End If
+            Else
+                cpVersionEmp = False
+                MessageBox.Show("Please type carrier logo texts.")
+                Exit Sub
+            End If
+        Else
+            done = False
+            ' Replace .plist Versioning
+            info(versionl1) = version2
+            info(versionl2) = version1
+            IO.File.WriteAllLines(ipccFile + "\Info.plist", info)
+            ' Convert Info.plist back into original format required
+            ' Replacement of version done.
+            count11 = 0
+            ' A second cmd.exe is started with the same StartInfo to convert Info.plist back to
+            ' binary.
+            cpip.Start()
+            cpsr = cpip.StandardInput
+            cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+            cpip.WaitForExit()
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+            End If
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+            End If
+            Using zip1 As ZipFile = New ZipFile
+                zip1.AddDirectory(Application.StartupPath + "/tmp/custom")
+                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+                MsgBox("File Saved, File has been saved to your Desktop")
+            End Using
+            ' The untouched source bundle is copied to tmp/original and zipped as the "_original"
+            ' package.
+            Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
+            If cpsuccess = True Then
+                Using zip1 As ZipFile = New ZipFile
+                    zip1.AddDirectory(Application.StartupPath + "/tmp/original")
+                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+                End Using
+                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")) Then
+                    Panel1.Enabled = True
+                    GroupBox1.Enabled = True
+                End If
+            Else
+                Panel1.Enabled = True
+                GroupBox1.Enabled = True
+                MessageBox.Show("Error copying directory")
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The checkbox ("iOS 6.1 or above") decides which stock bundle folder is used: Tick reads from
+    ''' the iOS6 folder, unTick from the base folder.
+    ''' </summary>
+    Private Sub Button9_Click_1(sender As Object, e As EventArgs) Handles Button9.Click
+        If CheckBox1.Checked = False Then
+            unTick()
+
+        Else
+            Tick()
+        End If
+    End Sub
+
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
+        Form2.Show()
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        ' This hides the builder panel and brings back the start screen controls.
+        Panel1.Visible = False
+        Button1.Visible = True
+        Label1.Visible = True
+        LinkLabel1.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' This sets the Black/White text color. The PictureBox swatch shows the chosen color.
+    ''' </summary>
+    Private Sub PictureBox_Click_1(sender As Object, e As EventArgs) Handles PictureBox.Click
+        ColorDialog1.AllowFullOpen = True
+        ColorDialog1.ShowHelp = True
+        ColorDialog1.Color = TextBox5.ForeColor
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
+            TextBox5.ForeColor = ColorDialog1.Color
+            PictureBox.BackColor = ColorDialog1.Color
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' This sets the etched text color. The PictureBox2 swatch shows the chosen color.
+    ''' </summary>
+    Private Sub PictureBox2_Click_1(sender As Object, e As EventArgs) Handles PictureBox2.Click
+        ColorDialog2.AllowFullOpen = True
+        ColorDialog2.ShowHelp = True
+        ColorDialog2.Color = TextBox6.ForeColor
+        If ColorDialog2.ShowDialog() = DialogResult.OK Then
+            TextBox6.ForeColor = ColorDialog2.Color
+            PictureBox2.BackColor = ColorDialog2.Color
+        End If
+    End Sub
+
+    Private Sub GroupBox4_Enter(sender As Object, e As EventArgs) Handles GroupBox4.Enter
+
+    End Sub
+
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+
+    End Sub
+
+    Private Sub LinkLabel1_Click(sender As Object, e As EventArgs) Handles LinkLabel1.Click
+        Process.Start("https://twitter.com/SampleMaker")
+    End Sub
+End Class
