@@ -220,8 +220,8 @@ Public Class Form1
         End If
         If Not carrierBundleEmpty Then
             If RadioButton1.Checked Then
-                ' This is checked only in "Logo From File" mode, and it looks only at PictureBox4.
-                imgEmpty = (PictureBox4.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
+                ' This is checked only in "Logo From File" mode, and it needs both previews.
+                imgEmpty = (PictureBox3.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
             End If
             If Not imgEmpty Then
                 If RadioButton2.Checked Then
@@ -251,14 +251,14 @@ Public Class Form1
                     ' combo boxes.
                     If Not TextBox2.Text = "" Then
                         plist2 = TextBox2.Text
-                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + Path.GetFileName(TextBox2.Text)
+                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
                     Else
                         ' iOS6.1 Paths and .bundles
                         plist2 = Application.StartupPath + "\" + "iOS6\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
                         ' The stock bundle is read from "<StartupPath>\iOS6\<device> Carrier
                         ' Bundles\<carrier>.bundle". The copy keeps the same folder name under
                         ' Payload.
-                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + ComboBox2.Text + ".bundle"
+                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
                     ' This returns False only when the user cancels the overwrite prompt. A
                     ' missing source folder throws DirectoryNotFoundException instead.
@@ -568,17 +568,31 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles Button3.Click
-        OpenFileDialog3.ShowDialog()
+        If OpenFileDialog3.ShowDialog() = DialogResult.OK Then
+            ' The package is unpacked into tmp/ipcc, which Create .IPCC neither clears nor fills, and
+            ' its bundle is then used like a browsed one.
+            If Directory.Exists(Application.StartupPath + "/tmp/ipcc") Then Directory.Delete(Application.StartupPath + "/tmp/ipcc", True)
+            Using zip1 As ZipFile = ZipFile.Read(OpenFileDialog3.FileName)
+                zip1.ExtractAll(Application.StartupPath + "/tmp/ipcc")
+            End Using
+            TextBox2.Text = Directory.GetDirectories(Application.StartupPath + "/tmp/ipcc/Payload")(0)
+        End If
     End Sub
 
     Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
         OpenFileDialog2.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
-        OpenFileDialog2.ShowDialog()
+        If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
+            blackPath = OpenFileDialog2.FileName
+            PictureBox3.Image = Image.FromFile(blackPath)
+        End If
     End Sub
 
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
         OpenFileDialog1.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            etchedPath = OpenFileDialog1.FileName
+            PictureBox4.Image = Image.FromFile(etchedPath)
+        End If
     End Sub
 
     ''' <summary>
@@ -594,13 +608,13 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' After a font change, the etched text is re-rendered into PictureBox1.
+    ''' After a font change, the etched text is re-rendered into PictureBox4.
     ''' </summary>
     Private Sub Button7_Click_1(sender As Object, e As EventArgs) Handles Button7.Click
         FontDialog1.Font = TextBox6.Font
         If FontDialog1.ShowDialog() = DialogResult.OK Then
             TextBox6.Font = FontDialog1.Font
-            PictureBox1.Image = saveStringAsImage(TextBox6)
+            PictureBox4.Image = saveStringAsImage(TextBox6)
         End If
     End Sub
     ''' <summary>
@@ -676,7 +690,7 @@ Public Class Form1
         End If
         If Not carrierBundleEmpty Then
             If RadioButton1.Checked Then
-                imgEmpty = (PictureBox4.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
+                imgEmpty = (PictureBox3.Image Is Nothing) Or (PictureBox4.Image Is Nothing)
             End If
             If Not imgEmpty Then
                 If RadioButton2.Checked Then
@@ -697,12 +711,12 @@ Public Class Form1
                     ipccFile = ""
                     If Not TextBox2.Text = "" Then
                         plist2 = TextBox2.Text
-                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + Path.GetFileName(TextBox2.Text)
+                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
                     Else
                         ' Stock bundles for this mode are read from "<StartupPath>\<device>
                         ' Carrier Bundles\<carrier>.bundle".
                         plist2 = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
-                        ipccFile = Application.StartupPath + "\tmp\custom\Payload\" + ComboBox2.Text + ".bundle"
+                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
                     Dim dirCopy As Boolean = CopyDirectory(plist2, ipccFile, False)
                     If dirCopy = True Then
