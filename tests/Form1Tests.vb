@@ -54,14 +54,16 @@ Public Class Form1Tests
                 open.DialogResult = DialogResult.OK
             ElseIf inside.OfType(Of Button).Any(Function(b) b.Text = "OK") Then
                 inside.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-            ElseIf openButton IsNot Nothing AndAlso files.Count > 0 AndAlso open IsNot shownDialog Then
-                ' The dialog is answered one tick after it shows, once Mono has filled its file view;
-                ' an earlier click can deadlock with the view's thumbnail thread.
-                shownDialog = open
             ElseIf openButton IsNot Nothing AndAlso files.Count > 0 Then
-                inside.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = files.Dequeue()
-                shownDialog = Nothing
-                openButton.PerformClick()
+                ' A file dialog is answered one tick after it shows, once Mono has filled its file
+                ' view; an earlier click can deadlock with the view's thumbnail thread.
+                If open Is shownDialog Then
+                    inside.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = files.Dequeue()
+                    shownDialog = Nothing
+                    openButton.PerformClick()
+                Else
+                    shownDialog = open
+                End If
             End If
         Next
     End Sub
