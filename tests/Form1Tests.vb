@@ -13,7 +13,8 @@ Imports Open_i_Source_Code
 <TestFixture>
 Public Class Form1Tests
     Private Shared ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(TestContext.CurrentContext.TestDirectory, "../../../../stubs"))
-    Private Shared ReadOnly Prefs As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "iTunes.prefs")
+    Private Shared ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
+    Private Shared ReadOnly Prefs As String = Path.Combine(Home, "iTunes.prefs")
     Private Shared ReadOnly Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
     Private Shared ReadOnly ShippedLogo As String = Path.Combine(TestContext.CurrentContext.TestDirectory, "ZeppelinLogos", "Logo.png")
     Private form As Form1
@@ -49,11 +50,12 @@ Public Class Form1Tests
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             Dim inside = AllControls(open)
             Dim openButton = inside.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+            Dim okButton = inside.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "OK")
             If open.GetType().Name = "MessageBoxForm" Then
                 messages.Add(open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(open))
                 open.DialogResult = DialogResult.OK
-            ElseIf inside.OfType(Of Button).Any(Function(b) b.Text = "OK") Then
-                inside.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+            ElseIf okButton IsNot Nothing Then
+                okButton.PerformClick()
             ElseIf openButton IsNot Nothing AndAlso files.Count > 0 Then
                 ' A file dialog is answered one tick after it shows, once Mono has filled its file
                 ' view; an earlier click can deadlock with the view's thumbnail thread.
@@ -132,8 +134,13 @@ Public Class Form1Tests
         Assert.That(info, Does.StartWith("bplist00").And.Contains(shortVersion).And.Contains(bundleVersion))
     End Sub
 
+    ''' <summary>Reads the file each time a waiting constraint asks, as "" while it is missing.</summary>
+    Private Shared Function Contents(name As String) As ActualValueDelegate(Of String)
+        Return Function() If(File.Exists(name), File.ReadAllText(name), "")
+    End Function
+
     Private Shared Sub WaitForPreference()
-        Assert.That(New ActualValueDelegate(Of String)(Function() If(File.Exists(Prefs), File.ReadAllText(Prefs), "")), [Is].EqualTo("carrier-testing=1" + vbLf).After(5000, 100))
+        Assert.That(Contents(Prefs), [Is].EqualTo("carrier-testing=1" + vbLf).After(5000, 100))
     End Sub
 
     <Test>
@@ -157,11 +164,11 @@ Public Class Form1Tests
 
     <Test>
     Public Sub LinkReachesBrowser()
-        Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
+        Dim log = Path.Combine(Home, "xdg-open.log")
         File.Delete(log)
         Click("Button8")
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of LinkLabel)("LinkLabel1"), {EventArgs.Empty})
-        Assert.That(New ActualValueDelegate(Of String)(Function() If(File.Exists(log), File.ReadAllText(log), "")), Does.Contain("https://twitter.com/SampleMaker").After(5000, 100))
+        Assert.That(Contents(log), Does.Contain("https://twitter.com/SampleMaker").After(5000, 100))
     End Sub
 
     <Test>
