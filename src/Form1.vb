@@ -260,9 +260,9 @@ Public Class Form1
                         ' Payload.
                         ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
-                    ' This returns False only when the user cancels the overwrite prompt. A
-                    ' missing source folder throws DirectoryNotFoundException instead.
-                    Dim dirCopy As Boolean = CopyDirectory(plist2, ipccFile, False)
+                    ' This is False when the source folder is missing or when the user cancels the
+                    ' overwrite prompt. Either way the controls are turned back on below.
+                    Dim dirCopy As Boolean = Directory.Exists(plist2) AndAlso CopyDirectory(plist2, ipccFile, False)
                     If dirCopy = True Then
                         ' Caught plutil step
                         cpip = New Process
@@ -346,12 +346,16 @@ Public Class Form1
                             For Each item As String In list
                                 File.Delete(ipccFile + "/" + item + ".png")
                                 ' A fresh bitmap is rendered for each file from the text box's
-                                ' current text, color and font.
-                                saveStringAsImage(TextBox5).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                ' current text, color and font, and released once saved.
+                                Using logo As Bitmap = saveStringAsImage(TextBox5)
+                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                End Using
                             Next
                             For Each item As String In list1
                                 File.Delete(ipccFile + "/" + item + ".png")
-                                saveStringAsImage(TextBox6).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                Using logo As Bitmap = saveStringAsImage(TextBox6)
+                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                End Using
                             Next
                         End If
                         ' iOS6.1 End
@@ -379,9 +383,10 @@ Public Class Form1
                         ' becomes 2.1 and 5.25 becomes 5.35.
                         version = Decimal.Parse(TextBox1.Text)
                         version += 0.1
-                        version1 = vbTab + "<string>" + version.ToString + "</string>"
-                        version2 = vbTab + "<string>" + version.ToString + ".0</string>"
-                        ' The short version string gets the ".0" form, e.g.
+                        version1 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
+                        version2 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
+                        ' The plists always take a dot as the decimal separator, whatever the
+                        ' locale. The short version string gets the ".0" form, e.g.
                         ' "<string>2.1.0</string>". CFBundleVersion gets the plain form,
                         ' "<string>2.1</string>". Both lines are rewritten with a single leading
                         ' tab.
@@ -474,6 +479,7 @@ Public Class Form1
             ' Info.plist is written back in binary form after the text edits.
             cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
             cpip.WaitForExit()
+            cpip.Dispose()
             ' Earlier packages with the same names on the desktop are deleted before saving. The
             ' name is "<bundle name>_<version>.ipcc", e.g. "Carrier_2.1.ipcc" for "Carrier.bundle"
             ' with version 2.
@@ -492,8 +498,11 @@ Public Class Form1
                 MsgBox("File Saved, File has been saved to your Desktop")
             End Using
             ' An untouched copy of the source bundle is zipped as "<bundle name>_original.ipcc"
-            ' with the same Payload layout. The copy asks before overwriting if tmp/original
-            ' already holds this bundle.
+            ' with the same Payload layout. tmp/original is emptied first, so no bundle from an
+            ' earlier run goes into it.
+            If Directory.Exists(Application.StartupPath + "/tmp/original") Then
+                Directory.Delete(Application.StartupPath + "/tmp/original", True)
+            End If
             Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
             If cpsuccess = True Then
                 Using zip1 As ZipFile = New ZipFile
@@ -640,7 +649,7 @@ Public Class Form1
         g = Drawing.Graphics.FromImage(bm)
 
         ' Let's create a font. This is part of the text embedding in the Bitmap.
-        font = New Drawing.Font(textBox.Font.Name, textBox.Font.Size)
+        font = New Drawing.Font(textBox.Font.Name, textBox.Font.Size, textBox.Font.Style)
 
         ' The text is drawn from the top-left corner with no padding.
         rectF = New Drawing.PointF(0, 0)
@@ -656,6 +665,11 @@ Public Class Form1
         ' Draw this into the buffer surface first, in this case the Bitmap image.
         g.DrawString(textBox.Text, font, brush, rectF)
 
+        ' Only the bitmap is handed on; the drawing objects are released here.
+        g.Dispose()
+        font.Dispose()
+        brush.Dispose()
+        brush1.Dispose()
         Return bm
     End Function
 
@@ -718,7 +732,7 @@ Public Class Form1
                         plist2 = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
                         ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
-                    Dim dirCopy As Boolean = CopyDirectory(plist2, ipccFile, False)
+                    Dim dirCopy As Boolean = Directory.Exists(plist2) AndAlso CopyDirectory(plist2, ipccFile, False)
                     If dirCopy = True Then
                         ' Caught plutil step
                         cpip = New Process
@@ -787,11 +801,15 @@ Public Class Form1
                         Else
                             For Each item As String In list
                                 File.Delete(ipccFile + "/" + item + ".png")
-                                saveStringAsImage(TextBox5).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                Using logo As Bitmap = saveStringAsImage(TextBox5)
+                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                End Using
                             Next
                             For Each item As String In list1
                                 File.Delete(ipccFile + "/" + item + ".png")
-                                saveStringAsImage(TextBox6).Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                Using logo As Bitmap = saveStringAsImage(TextBox6)
+                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                End Using
                             Next
                         End If
                         ' iOS6.1 End
@@ -810,8 +828,8 @@ Public Class Form1
 
                         version = Decimal.Parse(TextBox1.Text)
                         version += 0.1
-                        version1 = vbTab + "<string>" + version.ToString + "</string>"
-                        version2 = vbTab + "<string>" + version.ToString + ".0</string>"
+                        version1 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
+                        version2 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
                         ' The short version string gets "x.y.0" and CFBundleVersion gets "x.y",
                         ' each on the line after its key.
                         titems(versionl1) = version2
@@ -891,6 +909,7 @@ Public Class Form1
             cpsr = cpip.StandardInput
             cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
             cpip.WaitForExit()
+            cpip.Dispose()
             If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") Then
                 IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
             End If
@@ -902,8 +921,11 @@ Public Class Form1
                 zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
                 MsgBox("File Saved, File has been saved to your Desktop")
             End Using
-            ' The untouched source bundle is copied to tmp/original and zipped as the "_original"
-            ' package.
+            ' The untouched source bundle is copied to an emptied tmp/original and zipped as the
+            ' "_original" package.
+            If Directory.Exists(Application.StartupPath + "/tmp/original") Then
+                Directory.Delete(Application.StartupPath + "/tmp/original", True)
+            End If
             Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
             If cpsuccess = True Then
                 Using zip1 As ZipFile = New ZipFile

@@ -44,6 +44,7 @@ Public Class Form1Tests
             open.Close()
         Next
         messages.Clear()
+        Globalization.CultureInfo.CurrentCulture = Globalization.CultureInfo.InvariantCulture
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs) Handles closer.Tick
@@ -193,8 +194,10 @@ Public Class Form1Tests
     Public Sub CreateFromBundleFolder(ios6 As Boolean)
         Dim bundle = MakeBundle("Folder")
         Ctl(Of CheckBox)("CheckBox1").Checked = ios6
-        Ctl(Of TextBox)("TextBox2").Text = bundle
         UseTextLogos()
+        Ctl(Of TextBox)("TextBox2").Text = MakeBundle("Earlier")
+        Create("2")
+        Ctl(Of TextBox)("TextBox2").Text = bundle
         Create("2")
         Dim custom = Built("Folder_2.1.ipcc", "Folder")
         AssertVersions(custom, "2.1.0", "2.1")
@@ -202,6 +205,9 @@ Public Class Form1Tests
         For Each logo In custom.Keys.Where(Function(k) k.EndsWith(".png"))
             Assert.That(custom(logo).Take(4), [Is].EqualTo(New Byte() {&H89, &H50, &H4E, &H47}), logo)
         Next
+        Using zip = ZipFile.Read(Path.Combine(Desktop, "Folder_original.ipcc"))
+            Assert.That(zip.EntryFileNames, Has.None.Contains("Earlier"))
+        End Using
         Dim original = Built("Folder_original.ipcc", "Folder")
         Assert.That(original.Keys, [Is].EquivalentTo(Directory.GetFiles(bundle).Select(Function(f) Path.GetFileName(f))))
         For Each name In original.Keys
@@ -221,8 +227,10 @@ Public Class Form1Tests
         carriers.SelectedIndex = 0
         Ctl(Of CheckBox)("CheckBox1").Checked = ios6
         UseTextLogos()
+        ' A locale with a decimal comma names the package with it, but the plists keep the dot.
+        Globalization.CultureInfo.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Create("5")
-        AssertVersions(Built("Carrier_5.1.ipcc", "Carrier"), "5.1.0", "5.1")
+        AssertVersions(Built("Carrier_5,1.ipcc", "Carrier"), "5.1.0", "5.1")
         Assert.That(Built("Carrier_original.ipcc", "Carrier"), Has.Count.EqualTo(4))
     End Sub
 
@@ -267,6 +275,13 @@ Public Class Form1Tests
         form.plutilpath = ""
         Create("2")
         Assert.That(messages.Last(), [Is].EqualTo("Could not find plutil.exe. Please provide the file manually in ""Advanced""."))
+        form.plutilpath = Path.Combine(Stubs, "plutil.exe")
+        Ctl(Of TextBox)("TextBox2").Text = ""
+        Ctl(Of ComboBox)("ComboBox1").SelectedItem = "iPhone"
+        Ctl(Of ComboBox)("ComboBox2").Text = "Missing"
+        Create("2")
+        Assert.That(messages.Last(), [Is].EqualTo("Error copying directory"))
+        Assert.That(Ctl(Of Panel)("Panel1").Enabled, [Is].True)
         Assert.That(Directory.GetFiles(Desktop), [Is].Empty)
     End Sub
 
