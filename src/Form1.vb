@@ -87,11 +87,11 @@ Public Class Form1
 
         ' Each entry is a full path. Subfolders recurse, and files are copied under the same name.
         Dim fileandDirectoryEntries As String() = IO.Directory.GetFileSystemEntries(Src)
-        For Each thingy As String In fileandDirectoryEntries
-            If IO.Directory.Exists(thingy) Then
-                CopyDirectory(thingy, Dest & IO.Path.GetFileName(thingy), True)
+        For Each entry As String In fileandDirectoryEntries
+            If IO.Directory.Exists(entry) Then
+                CopyDirectory(entry, Dest & IO.Path.GetFileName(entry), True)
             Else
-                IO.File.Copy(thingy, Dest & IO.Path.GetFileName(thingy), True)
+                IO.File.Copy(entry, Dest & IO.Path.GetFileName(entry), True)
             End If
         Next
 
@@ -125,8 +125,8 @@ Public Class Form1
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs)
         Dim carrierBundles = Directory.GetDirectories(Application.StartupPath + "/" + ComboBox1.Text + " Carrier Bundles")
-        For Each carrierCarrier In carrierBundles
-            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierCarrier))
+        For Each carrierBundle In carrierBundles
+            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierBundle))
         Next
     End Sub
 
@@ -191,20 +191,20 @@ Public Class Form1
     ''' the desktop.
     ''' </summary>
     Private Sub Tick()
-        Dim count11 As Integer
+        Dim lineCount As Integer
         Dim version As Decimal = Nothing
-        Dim cpip As Process = Nothing
-        Dim cpsr As StreamWriter
-        Dim version1 As String = Nothing
-        Dim version2 As String = Nothing
-        Dim plist2 As String = Nothing
+        Dim cmdProcess As Process = Nothing
+        Dim cmdInput As StreamWriter
+        Dim bundleVersionLine As String = Nothing
+        Dim shortVersionLine As String = Nothing
+        Dim sourceBundle As String = Nothing
         Dim info() As String = Nothing
-        Dim ipccFile As String = Nothing
-        Dim titems() As String
-        Dim versionl1 As Integer = 0
-        Dim versionl2 As Integer = 0
+        Dim payloadBundle As String = Nothing
+        Dim versionLines() As String
+        Dim shortVersionIndex As Integer = 0
+        Dim bundleVersionIndex As Integer = 0
         Dim done As Boolean = False
-        Dim cpVersionEmp As Boolean = False
+        Dim logoTextEmpty As Boolean = False
         Dim imgEmpty As Boolean = False
         Dim carrierBundleEmpty As Boolean = False
         Dim skip As Boolean = False
@@ -226,9 +226,9 @@ Public Class Form1
             If Not imgEmpty Then
                 If RadioButton2.Checked Then
                     ' In "Create Logo" mode, both texts must be non-empty.
-                    cpVersionEmp = (TextBox5.Text = "") Or (TextBox6.Text = "")
+                    logoTextEmpty = (TextBox5.Text = "") Or (TextBox6.Text = "")
                 End If
-                If Not cpVersionEmp Then
+                If Not logoTextEmpty Then
                     If Not File.Exists(plutilpath) Then
                         MessageBox.Show("Could not find plutil.exe. Please provide the file manually in ""Advanced"".")
                         Exit Sub
@@ -245,43 +245,43 @@ Public Class Form1
                     End If
                     Directory.CreateDirectory(Application.StartupPath + "\tmp\custom\Payload")
 
-                    plist2 = ""
-                    ipccFile = ""
+                    sourceBundle = ""
+                    payloadBundle = ""
                     ' A bundle folder picked in TextBox2 takes priority over the Device/Carrier
                     ' combo boxes.
                     If Not TextBox2.Text = "" Then
-                        plist2 = TextBox2.Text
-                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
+                        sourceBundle = TextBox2.Text
+                        payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
                     Else
                         ' iOS6.1 Paths and .bundles
-                        plist2 = Application.StartupPath + "\" + "iOS6\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
+                        sourceBundle = Application.StartupPath + "\" + "iOS6\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
                         ' The stock bundle is read from "<StartupPath>\iOS6\<device> Carrier
                         ' Bundles\<carrier>.bundle". The copy keeps the same folder name under
                         ' Payload.
-                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
+                        payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
                     ' This is False when the source folder is missing or when the user cancels the
                     ' overwrite prompt. Either way the controls are turned back on below.
-                    Dim dirCopy As Boolean = Directory.Exists(plist2) AndAlso CopyDirectory(plist2, ipccFile, False)
+                    Dim dirCopy As Boolean = Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False)
                     If dirCopy = True Then
                         ' Caught plutil step
-                        cpip = New Process
-                        cpip.StartInfo.FileName = "cmd.exe"
-                        cpip.StartInfo.RedirectStandardInput = True
-                        cpip.StartInfo.UseShellExecute = False
-                        cpip.StartInfo.CreateNoWindow = True
-                        cpip.StartInfo.RedirectStandardOutput = True
-                        cpip.Start()
-                        cpsr = cpip.StandardInput
+                        cmdProcess = New Process
+                        cmdProcess.StartInfo.FileName = "cmd.exe"
+                        cmdProcess.StartInfo.RedirectStandardInput = True
+                        cmdProcess.StartInfo.UseShellExecute = False
+                        cmdProcess.StartInfo.CreateNoWindow = True
+                        cmdProcess.StartInfo.RedirectStandardOutput = True
+                        cmdProcess.Start()
+                        cmdInput = cmdProcess.StandardInput
                         ' cmd runs plutil in place on the copied Info.plist. This turns a binary
                         ' plist into XML so the line search below can find the keys. The trailing
                         ' "exit" ends cmd; without it WaitForExit would not return. Both paths are
                         ' quoted so they can contain spaces.
-                        cpsr.WriteLine("""" + plutilpath + """ -convert xml1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
-                        cpip.WaitForExit()
-                        Dim list As ArrayList = New ArrayList()
-                        Dim list1 As ArrayList = New ArrayList()
-                        Dim di As DirectoryInfo = New DirectoryInfo(ipccFile)
+                        cmdInput.WriteLine("""" + plutilpath + """ -convert xml1 """ + payloadBundle + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+                        cmdProcess.WaitForExit()
+                        Dim fsoNames As ArrayList = New ArrayList()
+                        Dim tsNames As ArrayList = New ArrayList()
+                        Dim di As DirectoryInfo = New DirectoryInfo(payloadBundle)
                         Dim files As IO.FileInfo() = di.GetFiles()
                         Dim fileItem As IO.FileInfo
                         Dim j As Integer = 0
@@ -292,69 +292,69 @@ Public Class Form1
                             ' only to the FSO list. Extensions are dropped here and every name is
                             ' later written back as ".png".
                             If fileItem.Name.Contains("FSO") Then
-                                list.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                                fsoNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             ElseIf fileItem.Name.Contains("TS") Then
-                                list1.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                                tsNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             End If
                             j = j + 1
                         Next
-                        Dim ext As Boolean = False
-                        For Each stringg1 As String In list
-                            If stringg1.Contains("@2x") Then
-                                ext = True
+                        Dim has2x As Boolean = False
+                        For Each logoName As String In fsoNames
+                            If logoName.Contains("@2x") Then
+                                has2x = True
                             End If
                         Next
                         ' If no name in the group already has "@2x", a "@2x" twin is added for
                         ' each one, so high-resolution files are created as well. Example:
                         ' "FSO_CARRIER_LOGO" also yields "FSO_CARRIER_LOGO@2x".
-                        If ext = False Then
+                        If has2x = False Then
                             ' The loop runs over a copy, because adding to an ArrayList while
                             ' enumerating that same list throws InvalidOperationException.
-                            For Each stringg As String In list.Clone
+                            For Each logoName As String In fsoNames.Clone
 
-                                list.Add(stringg + "@2x")
+                                fsoNames.Add(logoName + "@2x")
 
                             Next
                         End If
-                        ext = False
-                        For Each stringg1 As String In list1
-                            If stringg1.Contains("@2x") Then
-                                ext = True
+                        has2x = False
+                        For Each logoName As String In tsNames
+                            If logoName.Contains("@2x") Then
+                                has2x = True
                             End If
                         Next
-                        If ext = False Then
-                            For Each stringg As String In list1.Clone
+                        If has2x = False Then
+                            For Each logoName As String In tsNames.Clone
 
-                                list1.Add(stringg + "@2x")
+                                tsNames.Add(logoName + "@2x")
 
                             Next
                         End If
                         If RadioButton1.Checked = True Then
-                            For Each item As String In list
-                                File.Delete(ipccFile + "/" + item + ".png")
+                            For Each item As String In fsoNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
                                 ' The old file is deleted first because File.Copy without
                                 ' overwrite throws when the target exists. File.Delete does not
                                 ' throw when the file is missing, which is the case for the added
                                 ' @2x names.
-                                File.Copy(blackPath, ipccFile + "/" + item + ".png")
+                                File.Copy(blackPath, payloadBundle + "/" + item + ".png")
                             Next
-                            For Each item As String In list1
-                                File.Delete(ipccFile + "/" + item + ".png")
-                                File.Copy(etchedPath, ipccFile + "/" + item + ".png")
+                            For Each item As String In tsNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
+                                File.Copy(etchedPath, payloadBundle + "/" + item + ".png")
                             Next
                         Else
-                            For Each item As String In list
-                                File.Delete(ipccFile + "/" + item + ".png")
+                            For Each item As String In fsoNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
                                 ' A fresh bitmap is rendered for each file from the text box's
                                 ' current text, color and font, and released once saved.
                                 Using logo As Bitmap = saveStringAsImage(TextBox5)
-                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                    logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
-                            For Each item As String In list1
-                                File.Delete(ipccFile + "/" + item + ".png")
+                            For Each item As String In tsNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
                                 Using logo As Bitmap = saveStringAsImage(TextBox6)
-                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                    logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
                         End If
@@ -365,54 +365,54 @@ Public Class Form1
                         ' Changing the Version.plist is completely required.
                         ' otherwize, the phone won't register a change of the carrier.
                         ' */
-                        titems = File.ReadAllLines(ipccFile + "/version.plist")
-                        count11 = 0
-                        For Each line As String In titems
+                        versionLines = File.ReadAllLines(payloadBundle + "/version.plist")
+                        lineCount = 0
+                        For Each line As String In versionLines
 
                             If line.Contains("CFBundleShortVersionString") Then
                                 ' The value is taken to be on the line right after its key. So the
                                 ' stored index points at the <string> line, not the key line.
-                                versionl1 = count11 + 1
+                                shortVersionIndex = lineCount + 1
                             ElseIf line.Contains("CFBundleVersion") Then
-                                versionl2 = count11 + 1
+                                bundleVersionIndex = lineCount + 1
                             End If
-                            count11 += 1
+                            lineCount += 1
                         Next
 
                         ' The version is always raised by 0.1 over the typed value. For example, 2
                         ' becomes 2.1 and 5.25 becomes 5.35.
                         version = Decimal.Parse(TextBox1.Text)
                         version += 0.1
-                        version1 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
-                        version2 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
+                        bundleVersionLine = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
+                        shortVersionLine = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
                         ' The plists always take a dot as the decimal separator, whatever the
                         ' locale. The short version string gets the ".0" form, e.g.
                         ' "<string>2.1.0</string>". CFBundleVersion gets the plain form,
                         ' "<string>2.1</string>". Both lines are rewritten with a single leading
                         ' tab.
-                        titems(versionl1) = version2
-                        titems(versionl2) = version1
-                        IO.File.WriteAllLines(ipccFile + "/version.plist", titems)
+                        versionLines(shortVersionIndex) = shortVersionLine
+                        versionLines(bundleVersionIndex) = bundleVersionLine
+                        IO.File.WriteAllLines(payloadBundle + "/version.plist", versionLines)
                         ' End versiob Replacement.
 
                         ' Checks if Original Info.plist Version didn't changed. so you don't need to manually change it.
-                        info = File.ReadAllLines(ipccFile + "\Info.plist")
+                        info = File.ReadAllLines(payloadBundle + "\Info.plist")
                         ' The indexes are reset so the Info.plist search does not reuse the
                         ' version.plist positions.
-                        versionl1 = 0
-                        versionl2 = 0
-                        count11 = 0
+                        shortVersionIndex = 0
+                        bundleVersionIndex = 0
+                        lineCount = 0
                         For Each line As String In info
                             If line.Contains("CFBundleShortVersionString") Then
-                                versionl1 = count11 + 1
+                                shortVersionIndex = lineCount + 1
                             ElseIf line.Contains("CFBundleVersion") Then
-                                versionl2 = count11 + 1
+                                bundleVersionIndex = lineCount + 1
                             End If
-                            count11 += 1
+                            lineCount += 1
                         Next
                         ' This gates the second half of the method. The Info.plist edits, the
                         ' conversion back and the zipping only run when done is True.
-                        done = (versionl1 <= count11) And (versionl2 <= count11)
+                        done = (shortVersionIndex <= lineCount) And (bundleVersionIndex <= lineCount)
                         If done = False Then
                             Panel1.Enabled = True
                             GroupBox1.Enabled = True
@@ -439,7 +439,7 @@ Public Class Form1
         ' Reached when processing never set done. A message is shown here only for the input check
         ' that failed. If processing itself failed, its own message has already been shown.
         If done = False Then
-            If cpVersionEmp = False Then
+            If logoTextEmpty = False Then
                 If imgEmpty = False Then
                     If carrierBundleEmpty = True Then
                         carrierBundleEmpty = False
@@ -457,7 +457,7 @@ Public Class Form1
                     Exit Sub
                 End If
             Else
-                cpVersionEmp = False
+                logoTextEmpty = False
                 MessageBox.Show("Please type carrier logo texts.")
                 Exit Sub
             End If
@@ -466,35 +466,35 @@ Public Class Form1
             ' lines.
             done = False
             ' Replace .plist Versioning
-            info(versionl1) = version2
-            info(versionl2) = version1
-            IO.File.WriteAllLines(ipccFile + "\Info.plist", info)
+            info(shortVersionIndex) = shortVersionLine
+            info(bundleVersionIndex) = bundleVersionLine
+            IO.File.WriteAllLines(payloadBundle + "\Info.plist", info)
             ' Convert Info.plist back into original format required
             ' Replacement of version done.
-            count11 = 0
+            lineCount = 0
             ' The same Process object and StartInfo are started again, which runs a new cmd.exe
             ' for the reverse conversion.
-            cpip.Start()
-            cpsr = cpip.StandardInput
+            cmdProcess.Start()
+            cmdInput = cmdProcess.StandardInput
             ' Info.plist is written back in binary form after the text edits.
-            cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
-            cpip.WaitForExit()
-            cpip.Dispose()
+            cmdInput.WriteLine("""" + plutilpath + """ -convert binary1 """ + payloadBundle + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+            cmdProcess.WaitForExit()
+            cmdProcess.Dispose()
             ' Earlier packages with the same names on the desktop are deleted before saving. The
             ' name is "<bundle name>_<version>.ipcc", e.g. "Carrier_2.1.ipcc" for "Carrier.bundle"
             ' with version 2.
-            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") Then
-                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc")
             End If
-            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc") Then
-                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
             End If
 
             Using zip1 As ZipFile = New ZipFile
                 ' This adds the contents of tmp/custom, so the archive root holds
                 ' "Payload/<name>.bundle".
                 zip1.AddDirectory(Application.StartupPath + "/tmp/custom")
-                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc")
                 MsgBox("File Saved, File has been saved to your Desktop")
             End Using
             ' An untouched copy of the source bundle is zipped as "<bundle name>_original.ipcc"
@@ -503,14 +503,14 @@ Public Class Form1
             If Directory.Exists(Application.StartupPath + "/tmp/original") Then
                 Directory.Delete(Application.StartupPath + "/tmp/original", True)
             End If
-            Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
+            Dim cpsuccess As Boolean = CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False)
             If cpsuccess = True Then
                 Using zip1 As ZipFile = New ZipFile
                     zip1.AddDirectory(Application.StartupPath + "/tmp/original")
-                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
                 End Using
                 ' The controls are re-enabled here only when both packages exist on the desktop.
-                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")) Then
+                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")) Then
                     Panel1.Enabled = True
                     GroupBox1.Enabled = True
                 End If
@@ -561,10 +561,10 @@ Public Class Form1
         Dim carrierBundles = Directory.GetDirectories(Application.StartupPath + "/" + ComboBox1.Text + " Carrier Bundles")
         ' The list is cleared so switching devices does not mix or repeat carriers.
         ComboBox2.Items.Clear()
-        For Each carrierCarrier In carrierBundles
+        For Each carrierBundle In carrierBundles
             ' This drops the ".bundle" extension. Tick and unTick add it back when building the
             ' path.
-            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierCarrier))
+            ComboBox2.Items.Add(Path.GetFileNameWithoutExtension(carrierBundle))
         Next
     End Sub
 
@@ -678,20 +678,20 @@ Public Class Form1
     ''' which has no "iOS6" level.
     ''' </summary>
     Private Sub unTick()
-        Dim count11 As Integer
+        Dim lineCount As Integer
         Dim version As Decimal = Nothing
-        Dim cpip As Process = Nothing
-        Dim cpsr As StreamWriter
-        Dim version1 As String = Nothing
-        Dim version2 As String = Nothing
-        Dim plist2 As String = Nothing
+        Dim cmdProcess As Process = Nothing
+        Dim cmdInput As StreamWriter
+        Dim bundleVersionLine As String = Nothing
+        Dim shortVersionLine As String = Nothing
+        Dim sourceBundle As String = Nothing
         Dim info() As String = Nothing
-        Dim ipccFile As String = Nothing
-        Dim titems() As String
-        Dim versionl1 As Integer = Nothing
-        Dim versionl2 As Integer = Nothing
+        Dim payloadBundle As String = Nothing
+        Dim versionLines() As String
+        Dim shortVersionIndex As Integer = Nothing
+        Dim bundleVersionIndex As Integer = Nothing
         Dim done As Boolean = False
-        Dim cpVersionEmp As Boolean = False
+        Dim logoTextEmpty As Boolean = False
         Dim imgEmpty As Boolean = False
         Dim carrierBundleEmpty As Boolean = False
         Dim skip As Boolean = False
@@ -708,9 +708,9 @@ Public Class Form1
             End If
             If Not imgEmpty Then
                 If RadioButton2.Checked Then
-                    cpVersionEmp = (TextBox5.Text = "") Or (TextBox6.Text = "")
+                    logoTextEmpty = (TextBox5.Text = "") Or (TextBox6.Text = "")
                 End If
-                If Not cpVersionEmp Then
+                If Not logoTextEmpty Then
                     If Not File.Exists(plutilpath) Then
                         MessageBox.Show("Could not find plutil.exe. Please provide the file manually in ""Advanced"".")
                         Exit Sub
@@ -721,138 +721,138 @@ Public Class Form1
                         Directory.Delete(Application.StartupPath + "\tmp\custom\Payload", True)
                     End If
                     Directory.CreateDirectory(Application.StartupPath + "\tmp\custom\Payload")
-                    plist2 = ""
-                    ipccFile = ""
+                    sourceBundle = ""
+                    payloadBundle = ""
                     If Not TextBox2.Text = "" Then
-                        plist2 = TextBox2.Text
-                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
+                        sourceBundle = TextBox2.Text
+                        payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + Path.GetFileName(TextBox2.Text)
                     Else
                         ' Stock bundles for this mode are read from "<StartupPath>\<device>
                         ' Carrier Bundles\<carrier>.bundle".
-                        plist2 = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
-                        ipccFile = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
+                        sourceBundle = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
+                        payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
-                    Dim dirCopy As Boolean = Directory.Exists(plist2) AndAlso CopyDirectory(plist2, ipccFile, False)
+                    Dim dirCopy As Boolean = Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False)
                     If dirCopy = True Then
                         ' Caught plutil step
-                        cpip = New Process
-                        cpip.StartInfo.FileName = "cmd.exe"
-                        cpip.StartInfo.RedirectStandardInput = True
-                        cpip.StartInfo.UseShellExecute = False
-                        cpip.StartInfo.CreateNoWindow = True
-                        cpip.StartInfo.RedirectStandardOutput = True
-                        cpip.Start()
-                        cpsr = cpip.StandardInput
+                        cmdProcess = New Process
+                        cmdProcess.StartInfo.FileName = "cmd.exe"
+                        cmdProcess.StartInfo.RedirectStandardInput = True
+                        cmdProcess.StartInfo.UseShellExecute = False
+                        cmdProcess.StartInfo.CreateNoWindow = True
+                        cmdProcess.StartInfo.RedirectStandardOutput = True
+                        cmdProcess.Start()
+                        cmdInput = cmdProcess.StandardInput
                         ' This converts Info.plist to XML so its keys can be found line by line.
                         ' The "exit" line lets WaitForExit return.
-                        cpsr.WriteLine("""" + plutilpath + """ -convert xml1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
-                        cpip.WaitForExit()
-                        Dim list As ArrayList = New ArrayList()
-                        Dim list1 As ArrayList = New ArrayList()
-                        Dim di As DirectoryInfo = New DirectoryInfo(ipccFile)
+                        cmdInput.WriteLine("""" + plutilpath + """ -convert xml1 """ + payloadBundle + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+                        cmdProcess.WaitForExit()
+                        Dim fsoNames As ArrayList = New ArrayList()
+                        Dim tsNames As ArrayList = New ArrayList()
+                        Dim di As DirectoryInfo = New DirectoryInfo(payloadBundle)
                         Dim files As IO.FileInfo() = di.GetFiles()
                         Dim fileItem As IO.FileInfo
                         Dim j As Integer = 0
                         For Each fileItem In files
                             If fileItem.Name.Contains("FSO") Then
-                                list.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                                fsoNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             ElseIf fileItem.Name.Contains("TS") Then
-                                list1.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
+                                tsNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             End If
                             j = j + 1
                         Next
-                        Dim ext As Boolean = False
-                        For Each stringg1 As String In list
-                            If stringg1.Contains("@2x") Then
-                                ext = True
+                        Dim has2x As Boolean = False
+                        For Each logoName As String In fsoNames
+                            If logoName.Contains("@2x") Then
+                                has2x = True
                             End If
                         Next
-                        If ext = False Then
+                        If has2x = False Then
                             ' This loops over a copy, because adding to the list being enumerated
                             ' would throw.
-                            For Each stringg As String In list.Clone
+                            For Each logoName As String In fsoNames.Clone
 
-                                list.Add(stringg + "@2x")
+                                fsoNames.Add(logoName + "@2x")
 
                             Next
                         End If
-                        ext = False
-                        For Each stringg1 As String In list1
-                            If stringg1.Contains("@2x") Then
-                                ext = True
+                        has2x = False
+                        For Each logoName As String In tsNames
+                            If logoName.Contains("@2x") Then
+                                has2x = True
                             End If
                         Next
-                        If ext = False Then
-                            For Each stringg As String In list1.Clone
+                        If has2x = False Then
+                            For Each logoName As String In tsNames.Clone
 
-                                list1.Add(stringg + "@2x")
+                                tsNames.Add(logoName + "@2x")
 
                             Next
                         End If
                         If RadioButton1.Checked = True Then
-                            For Each item As String In list
-                                File.Delete(ipccFile + "/" + item + ".png")
-                                File.Copy(blackPath, ipccFile + "/" + item + ".png")
+                            For Each item As String In fsoNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
+                                File.Copy(blackPath, payloadBundle + "/" + item + ".png")
                             Next
-                            For Each item As String In list1
-                                File.Delete(ipccFile + "/" + item + ".png")
-                                File.Copy(etchedPath, ipccFile + "/" + item + ".png")
+                            For Each item As String In tsNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
+                                File.Copy(etchedPath, payloadBundle + "/" + item + ".png")
                             Next
                         Else
-                            For Each item As String In list
-                                File.Delete(ipccFile + "/" + item + ".png")
+                            For Each item As String In fsoNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
                                 Using logo As Bitmap = saveStringAsImage(TextBox5)
-                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                    logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
-                            For Each item As String In list1
-                                File.Delete(ipccFile + "/" + item + ".png")
+                            For Each item As String In tsNames
+                                File.Delete(payloadBundle + "/" + item + ".png")
                                 Using logo As Bitmap = saveStringAsImage(TextBox6)
-                                    logo.Save(ipccFile + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
+                                    logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
                         End If
                         ' iOS6.1 End
                         ' Checks and replaces version.plist
-                        titems = File.ReadAllLines(ipccFile + "/version.plist")
-                        count11 = 0
-                        For Each line As String In titems
+                        versionLines = File.ReadAllLines(payloadBundle + "/version.plist")
+                        lineCount = 0
+                        For Each line As String In versionLines
 
                             If line.Contains("CFBundleShortVersionString") Then
-                                versionl1 = count11 + 1
+                                shortVersionIndex = lineCount + 1
                             ElseIf line.Contains("CFBundleVersion") Then
-                                versionl2 = count11 + 1
+                                bundleVersionIndex = lineCount + 1
                             End If
-                            count11 += 1
+                            lineCount += 1
                         Next
 
                         version = Decimal.Parse(TextBox1.Text)
                         version += 0.1
-                        version1 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
-                        version2 = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
+                        bundleVersionLine = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + "</string>"
+                        shortVersionLine = vbTab + "<string>" + version.ToString(Globalization.CultureInfo.InvariantCulture) + ".0</string>"
                         ' The short version string gets "x.y.0" and CFBundleVersion gets "x.y",
                         ' each on the line after its key.
-                        titems(versionl1) = version2
-                        titems(versionl2) = version1
-                        IO.File.WriteAllLines(ipccFile + "/version.plist", titems)
+                        versionLines(shortVersionIndex) = shortVersionLine
+                        versionLines(bundleVersionIndex) = bundleVersionLine
+                        IO.File.WriteAllLines(payloadBundle + "/version.plist", versionLines)
                         ' End versiob Replacement.
 
                         ' Checks if Original Info.plist Version didn't changed. so you don't need to manually change it.
-                        info = File.ReadAllLines(ipccFile + "\Info.plist")
-                        versionl1 = 0
-                        versionl2 = 0
-                        count11 = 0
+                        info = File.ReadAllLines(payloadBundle + "\Info.plist")
+                        shortVersionIndex = 0
+                        bundleVersionIndex = 0
+                        lineCount = 0
                         For Each line As String In info
                             If line.Contains("CFBundleShortVersionString") Then
-                                versionl1 = count11 + 1
+                                shortVersionIndex = lineCount + 1
                             ElseIf line.Contains("CFBundleVersion") Then
-                                versionl2 = count11 + 1
+                                bundleVersionIndex = lineCount + 1
                             End If
-                            count11 += 1
+                            lineCount += 1
                         Next
                         ' Only when done is True does the Info.plist update, the binary conversion
                         ' and the zipping below run.
-                        done = (versionl1 <= count11) And (versionl2 <= count11)
+                        done = (shortVersionIndex <= lineCount) And (bundleVersionIndex <= lineCount)
                         If done = False Then
                             Panel1.Enabled = True
                             GroupBox1.Enabled = True
@@ -874,7 +874,7 @@ Public Class Form1
         End If
 
         If done = False Then
-            If cpVersionEmp = False Then
+            If logoTextEmpty = False Then
                 If imgEmpty = False Then
                     If carrierBundleEmpty = True Then
                         carrierBundleEmpty = False
@@ -890,35 +890,35 @@ Public Class Form1
                     Exit Sub
                 End If
             Else
-                cpVersionEmp = False
+                logoTextEmpty = False
                 MessageBox.Show("Please type carrier logo texts.")
                 Exit Sub
             End If
         Else
             done = False
             ' Replace .plist Versioning
-            info(versionl1) = version2
-            info(versionl2) = version1
-            IO.File.WriteAllLines(ipccFile + "\Info.plist", info)
+            info(shortVersionIndex) = shortVersionLine
+            info(bundleVersionIndex) = bundleVersionLine
+            IO.File.WriteAllLines(payloadBundle + "\Info.plist", info)
             ' Convert Info.plist back into original format required
             ' Replacement of version done.
-            count11 = 0
+            lineCount = 0
             ' A second cmd.exe is started with the same StartInfo to convert Info.plist back to
             ' binary.
-            cpip.Start()
-            cpsr = cpip.StandardInput
-            cpsr.WriteLine("""" + plutilpath + """ -convert binary1 """ + ipccFile + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
-            cpip.WaitForExit()
-            cpip.Dispose()
-            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") Then
-                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+            cmdProcess.Start()
+            cmdInput = cmdProcess.StandardInput
+            cmdInput.WriteLine("""" + plutilpath + """ -convert binary1 """ + payloadBundle + "\Info.plist""" & vbCrLf & "exit" & vbCrLf)
+            cmdProcess.WaitForExit()
+            cmdProcess.Dispose()
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc")
             End If
-            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc") Then
-                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+            If IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc") Then
+                IO.File.Delete(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
             End If
             Using zip1 As ZipFile = New ZipFile
                 zip1.AddDirectory(Application.StartupPath + "/tmp/custom")
-                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc")
+                zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc")
                 MsgBox("File Saved, File has been saved to your Desktop")
             End Using
             ' The untouched source bundle is copied to an emptied tmp/original and zipped as the
@@ -926,13 +926,13 @@ Public Class Form1
             If Directory.Exists(Application.StartupPath + "/tmp/original") Then
                 Directory.Delete(Application.StartupPath + "/tmp/original", True)
             End If
-            Dim cpsuccess As Boolean = CopyDirectory(plist2, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(ipccFile), False)
+            Dim cpsuccess As Boolean = CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False)
             If cpsuccess = True Then
                 Using zip1 As ZipFile = New ZipFile
                     zip1.AddDirectory(Application.StartupPath + "/tmp/original")
-                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")
+                    zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
                 End Using
-                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(ipccFile) + "_original.ipcc")) Then
+                If (IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_" + version.ToString + ".ipcc") And IO.File.Exists(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")) Then
                     Panel1.Enabled = True
                     GroupBox1.Enabled = True
                 End If
