@@ -24,7 +24,6 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         GroupBox1.Visible = False
         RadioButton1.Enabled = True
-        Me.Size = Me.Size
         ' The Program Files paths are tried first. check() switches to the " (x86)" folders only
         ' when iTunes is not found here.
         itunespath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles) + "\iTunes\iTunes.exe"
@@ -117,8 +116,7 @@ Public Class Form1
         FolderBrowserDialog1.ShowDialog()
         ' Only folders whose path contains ".bundle" are accepted. Any other choice, or Cancel,
         ' leaves TextBox2 unchanged.
-        Dim result As Boolean = FolderBrowserDialog1.SelectedPath.Contains(".bundle")
-        If result = True Then
+        If FolderBrowserDialog1.SelectedPath.Contains(".bundle") Then
             TextBox2.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
@@ -207,7 +205,6 @@ Public Class Form1
         Dim logoTextEmpty As Boolean = False
         Dim imgEmpty As Boolean = False
         Dim carrierBundleEmpty As Boolean = False
-        Dim skip As Boolean = False
         ' The version text must be numeric, because Decimal.Parse below relies on it.
         If IsNumeric(TextBox1.Text) = False Then
             MessageBox.Show("Invaild Carrier Bundle Version.")
@@ -260,10 +257,10 @@ Public Class Form1
                         ' Payload.
                         payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
-                    ' This is False when the source folder is missing or when the user cancels the
-                    ' overwrite prompt. Either way the controls are turned back on below.
-                    Dim dirCopy As Boolean = Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False)
-                    If dirCopy = True Then
+                    ' Nothing is copied when the source folder is missing, and CopyDirectory is False
+                    ' when the user cancels the overwrite prompt. Either way the controls are turned
+                    ' back on below.
+                    If Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False) Then
                         ' Caught plutil step
                         cmdProcess = New Process
                         cmdProcess.StartInfo.FileName = "cmd.exe"
@@ -281,12 +278,8 @@ Public Class Form1
                         cmdProcess.WaitForExit()
                         Dim fsoNames As ArrayList = New ArrayList()
                         Dim tsNames As ArrayList = New ArrayList()
-                        Dim di As DirectoryInfo = New DirectoryInfo(payloadBundle)
-                        Dim files As IO.FileInfo() = di.GetFiles()
-                        Dim fileItem As IO.FileInfo
-                        Dim j As Integer = 0
 
-                        For Each fileItem In files
+                        For Each fileItem As IO.FileInfo In New DirectoryInfo(payloadBundle).GetFiles()
                             ' Image names containing "FSO" get the Black/White logo, and names
                             ' containing "TS" get the etched logo. A name containing both goes
                             ' only to the FSO list. Extensions are dropped here and every name is
@@ -296,7 +289,6 @@ Public Class Form1
                             ElseIf fileItem.Name.Contains("TS") Then
                                 tsNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             End If
-                            j = j + 1
                         Next
                         Dim has2x As Boolean = False
                         For Each logoName As String In fsoNames
@@ -422,7 +414,6 @@ Public Class Form1
                                 Directory.Delete(Application.StartupPath + "/tmp", True)
                             End If
                             MessageBox.Show("Could not change Info.plist Version, check plutil.exe")
-                            skip = True
                         End If
                         ' End of Erorr checking
                     Else
@@ -448,7 +439,6 @@ Public Class Form1
                     Else
                         ' Nothing is shown here, because the copy or version step has already
                         ' reported its error.
-                        skip = False
                         Exit Sub
                     End If
                 Else
@@ -503,8 +493,7 @@ Public Class Form1
             If Directory.Exists(Application.StartupPath + "/tmp/original") Then
                 Directory.Delete(Application.StartupPath + "/tmp/original", True)
             End If
-            Dim cpsuccess As Boolean = CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False)
-            If cpsuccess = True Then
+            If CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False) Then
                 Using zip1 As ZipFile = New ZipFile
                     zip1.AddDirectory(Application.StartupPath + "/tmp/original")
                     zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
@@ -570,8 +559,7 @@ Public Class Form1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         FolderBrowserDialog1.ShowDialog()
-        Dim result As Boolean = FolderBrowserDialog1.SelectedPath.Contains(".bundle")
-        If result = True Then
+        If FolderBrowserDialog1.SelectedPath.Contains(".bundle") Then
             TextBox2.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
@@ -632,27 +620,21 @@ Public Class Form1
     ''' bitmap.
     ''' </summary>
     Function saveStringAsImage(ByVal textBox As TextBox, Optional ByVal dest As String = "") As System.Drawing.Bitmap
-        Dim pixelWidth As Integer
         Dim bm As Drawing.Bitmap
         Dim g As Drawing.Graphics
         Dim font As Drawing.Font
-        Dim rectF As Drawing.PointF
         Dim brush As Drawing.SolidBrush
         Dim brush1 As Drawing.SolidBrush
         ' Create an empty Bitmap image
-        pixelWidth = textBox.Size.Width
         ' The width and height come from the control's size, not the text, so the image matches
         ' the box on screen.
-        bm = New Drawing.Bitmap(pixelWidth, textBox.Size.Height)
+        bm = New Drawing.Bitmap(textBox.Size.Width, textBox.Size.Height)
 
         ' Get the Graphics object for the Bitmap, to draw our string
         g = Drawing.Graphics.FromImage(bm)
 
         ' Let's create a font. This is part of the text embedding in the Bitmap.
         font = New Drawing.Font(textBox.Font.Name, textBox.Font.Size, textBox.Font.Style)
-
-        ' The text is drawn from the top-left corner with no padding.
-        rectF = New Drawing.PointF(0, 0)
 
         ' Need some colors, obviously for the text and background.
         brush = New Drawing.SolidBrush(textBox.ForeColor)
@@ -663,7 +645,8 @@ Public Class Form1
         g.FillRectangle(brush1, 0, 0, textBox.Size.Width, textBox.Size.Height)
 
         ' Draw this into the buffer surface first, in this case the Bitmap image.
-        g.DrawString(textBox.Text, font, brush, rectF)
+        ' The text is drawn from the top-left corner with no padding.
+        g.DrawString(textBox.Text, font, brush, Drawing.PointF.Empty)
 
         ' Only the bitmap is handed on; the drawing objects are released here.
         g.Dispose()
@@ -694,7 +677,6 @@ Public Class Form1
         Dim logoTextEmpty As Boolean = False
         Dim imgEmpty As Boolean = False
         Dim carrierBundleEmpty As Boolean = False
-        Dim skip As Boolean = False
         If IsNumeric(TextBox1.Text) = False Then
             MessageBox.Show("Invaild Carrier Bundle Version.")
             Exit Sub
@@ -732,8 +714,7 @@ Public Class Form1
                         sourceBundle = Application.StartupPath + "\" + ComboBox1.Text + " Carrier Bundles\" + ComboBox2.Text + ".bundle"
                         payloadBundle = Application.StartupPath + "/tmp/custom/Payload/" + ComboBox2.Text + ".bundle"
                     End If
-                    Dim dirCopy As Boolean = Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False)
-                    If dirCopy = True Then
+                    If Directory.Exists(sourceBundle) AndAlso CopyDirectory(sourceBundle, payloadBundle, False) Then
                         ' Caught plutil step
                         cmdProcess = New Process
                         cmdProcess.StartInfo.FileName = "cmd.exe"
@@ -749,17 +730,12 @@ Public Class Form1
                         cmdProcess.WaitForExit()
                         Dim fsoNames As ArrayList = New ArrayList()
                         Dim tsNames As ArrayList = New ArrayList()
-                        Dim di As DirectoryInfo = New DirectoryInfo(payloadBundle)
-                        Dim files As IO.FileInfo() = di.GetFiles()
-                        Dim fileItem As IO.FileInfo
-                        Dim j As Integer = 0
-                        For Each fileItem In files
+                        For Each fileItem As IO.FileInfo In New DirectoryInfo(payloadBundle).GetFiles()
                             If fileItem.Name.Contains("FSO") Then
                                 fsoNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             ElseIf fileItem.Name.Contains("TS") Then
                                 tsNames.Add(Path.GetFileNameWithoutExtension(fileItem.Name))
                             End If
-                            j = j + 1
                         Next
                         Dim has2x As Boolean = False
                         For Each logoName As String In fsoNames
@@ -860,7 +836,6 @@ Public Class Form1
                                 Directory.Delete(Application.StartupPath + "/tmp", True)
                             End If
                             MessageBox.Show("Could not change Info.plist Version, check plutil.exe")
-                            skip = True
                         End If
                         ' End of Erorr checking
                     Else
@@ -881,7 +856,6 @@ Public Class Form1
                         MessageBox.Show("Please choose carrier bundle to modify.")
                         Exit Sub
                     Else
-                        skip = False
                         Exit Sub
                     End If
                 Else
@@ -926,8 +900,7 @@ Public Class Form1
             If Directory.Exists(Application.StartupPath + "/tmp/original") Then
                 Directory.Delete(Application.StartupPath + "/tmp/original", True)
             End If
-            Dim cpsuccess As Boolean = CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False)
-            If cpsuccess = True Then
+            If CopyDirectory(sourceBundle, Application.StartupPath + "/tmp/original/Payload/" + Path.GetFileName(payloadBundle), False) Then
                 Using zip1 As ZipFile = New ZipFile
                     zip1.AddDirectory(Application.StartupPath + "/tmp/original")
                     zip1.Save(Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) + "/" + Path.GetFileNameWithoutExtension(payloadBundle) + "_original.ipcc")
