@@ -160,7 +160,7 @@ Public Class Form1
         FontDialog1.Font = TextBox5.Font
         If FontDialog1.ShowDialog() = DialogResult.OK Then
             TextBox5.Font = FontDialog1.Font
-            PictureBox3.Image = saveStringAsImage(TextBox5)
+            PictureBox3.Image = drawStringAsImage(TextBox5)
 
         End If
     End Sub
@@ -169,7 +169,7 @@ Public Class Form1
         FontDialog1.Font = TextBox3.Font
         If FontDialog1.ShowDialog() = DialogResult.OK Then
             TextBox3.Font = FontDialog1.Font
-            PictureBox1.Image = saveStringAsImage(TextBox3)
+            PictureBox1.Image = drawStringAsImage(TextBox3)
         End If
     End Sub
     Private Sub Button9_Click(sender As Object, e As EventArgs)
@@ -339,13 +339,13 @@ Public Class Form1
                                 File.Delete(payloadBundle + "/" + item + ".png")
                                 ' A fresh bitmap is rendered for each file from the text box's
                                 ' current text, color and font, and released once saved.
-                                Using logo As Bitmap = saveStringAsImage(TextBox5)
+                                Using logo As Bitmap = drawStringAsImage(TextBox5)
                                     logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
                             For Each item As String In tsNames
                                 File.Delete(payloadBundle + "/" + item + ".png")
-                                Using logo As Bitmap = saveStringAsImage(TextBox6)
+                                Using logo As Bitmap = drawStringAsImage(TextBox6)
                                     logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
@@ -599,7 +599,7 @@ Public Class Form1
         FontDialog1.Font = TextBox5.Font
         If FontDialog1.ShowDialog() = DialogResult.OK Then
             TextBox5.Font = FontDialog1.Font
-            PictureBox3.Image = saveStringAsImage(TextBox5)
+            PictureBox3.Image = drawStringAsImage(TextBox5)
 
         End If
     End Sub
@@ -611,7 +611,7 @@ Public Class Form1
         FontDialog1.Font = TextBox6.Font
         If FontDialog1.ShowDialog() = DialogResult.OK Then
             TextBox6.Font = FontDialog1.Font
-            PictureBox4.Image = saveStringAsImage(TextBox6)
+            PictureBox4.Image = drawStringAsImage(TextBox6)
         End If
     End Sub
     ''' <summary>
@@ -619,12 +619,12 @@ Public Class Form1
     ''' background. Text wider or taller than the box is cut off. The caller owns the returned
     ''' bitmap.
     ''' </summary>
-    Function saveStringAsImage(ByVal textBox As TextBox, Optional ByVal dest As String = "") As System.Drawing.Bitmap
+    Function drawStringAsImage(ByVal textBox As TextBox) As System.Drawing.Bitmap
         Dim bm As Drawing.Bitmap
         Dim g As Drawing.Graphics
         Dim font As Drawing.Font
-        Dim brush As Drawing.SolidBrush
-        Dim brush1 As Drawing.SolidBrush
+        Dim textBrush As Drawing.SolidBrush
+        Dim backgroundBrush As Drawing.SolidBrush
         ' Create an empty Bitmap image
         ' The width and height come from the control's size, not the text, so the image matches
         ' the box on screen.
@@ -637,22 +637,22 @@ Public Class Form1
         font = New Drawing.Font(textBox.Font.Name, textBox.Font.Size, textBox.Font.Style)
 
         ' Need some colors, obviously for the text and background.
-        brush = New Drawing.SolidBrush(textBox.ForeColor)
+        textBrush = New Drawing.SolidBrush(textBox.ForeColor)
         ' Alpha 0 makes the background transparent, and the PNG keeps that.
-        brush1 = New Drawing.SolidBrush(Drawing.Color.FromArgb(0, 0, 0, 0))
+        backgroundBrush = New Drawing.SolidBrush(Drawing.Color.FromArgb(0, 0, 0, 0))
 
         ' Draw the transparent background
-        g.FillRectangle(brush1, 0, 0, textBox.Size.Width, textBox.Size.Height)
+        g.FillRectangle(backgroundBrush, 0, 0, textBox.Size.Width, textBox.Size.Height)
 
         ' Draw this into the buffer surface first, in this case the Bitmap image.
         ' The text is drawn from the top-left corner with no padding.
-        g.DrawString(textBox.Text, font, brush, Drawing.PointF.Empty)
+        g.DrawString(textBox.Text, font, textBrush, Drawing.PointF.Empty)
 
         ' Only the bitmap is handed on; the drawing objects are released here.
         g.Dispose()
         font.Dispose()
-        brush.Dispose()
-        brush1.Dispose()
+        textBrush.Dispose()
+        backgroundBrush.Dispose()
         Return bm
     End Function
 
@@ -777,13 +777,13 @@ Public Class Form1
                         Else
                             For Each item As String In fsoNames
                                 File.Delete(payloadBundle + "/" + item + ".png")
-                                Using logo As Bitmap = saveStringAsImage(TextBox5)
+                                Using logo As Bitmap = drawStringAsImage(TextBox5)
                                     logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
                             For Each item As String In tsNames
                                 File.Delete(payloadBundle + "/" + item + ".png")
-                                Using logo As Bitmap = saveStringAsImage(TextBox6)
+                                Using logo As Bitmap = drawStringAsImage(TextBox6)
                                     logo.Save(payloadBundle + "/" + item + ".png", System.Drawing.Imaging.ImageFormat.Png)
                                 End Using
                             Next
