@@ -577,7 +577,9 @@ Public Class Form1
     End Sub
 
     Private Sub Button4_Click_1(sender As Object, e As EventArgs) Handles Button4.Click
-        OpenFileDialog2.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        ' The folder is joined with the platform's separator, because the dialog's FileName starts
+        ' with it and Image.FromFile hands that path to native GDI+.
+        OpenFileDialog2.InitialDirectory = Path.Combine(Application.StartupPath, "ZeppelinLogos")
         If OpenFileDialog2.ShowDialog() = DialogResult.OK Then
             blackPath = OpenFileDialog2.FileName
             PictureBox3.Image = Image.FromFile(blackPath)
@@ -585,7 +587,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click_1(sender As Object, e As EventArgs) Handles Button5.Click
-        OpenFileDialog1.InitialDirectory = Application.StartupPath + "\ZeppelinLogos"
+        OpenFileDialog1.InitialDirectory = Path.Combine(Application.StartupPath, "ZeppelinLogos")
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             etchedPath = OpenFileDialog1.FileName
             PictureBox4.Image = Image.FromFile(etchedPath)

@@ -243,7 +243,7 @@ Public Class Form1Tests
         End Using
         files.Enqueue(black)
         Click("Button4")
-        files.Enqueue(ShippedLogo)
+        files.Enqueue("Logo.png")
         Click("Button5")
         Assert.That({form.blackPath, form.etchedPath}, [Is].EqualTo({black, ShippedLogo}))
         Assert.That(Ctl(Of PictureBox)("PictureBox3").Image.Size, [Is].EqualTo(New Size(4, 2)))
